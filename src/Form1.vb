@@ -320,8 +320,8 @@ Public Class Form1
             Try
                 ' With ReadTimeout at 10000 ms, a device that stops sending throws here after 10
                 ' s. "Z" is then sent and the loop ends.
-                tmp1 = SerialPort1.ReadChar
-                tmp2 = CStr(SerialPort1.ReadChar)
+                tmp1 = SerialPort1.ReadByte
+                tmp2 = CStr(SerialPort1.ReadByte)
             Catch ex As Exception
                 MsgBox("受信タイムアウトです。")
                 SerialPort1.Write("Z")
