@@ -310,8 +310,8 @@ Public Class Form1
         'チャートのX軸単位をMHz単位としてポイントを配置
         For dds_out_f = start_f To stop_f Step dds_step_f
             cnt = cnt + 1
-            ' The sweep runs on the UI thread, so DoEvents every 2000 points is the only time a
-            ' Stop click (Button7) can run and set stop_on. Start stays disabled meanwhile, so
+            ' The sweep runs on the UI thread, so within a sweep DoEvents every 2000 points is the
+            ' only time a Stop click (Button7) can run and set stop_on. Start stays disabled meanwhile, so
             ' this sweep cannot be re-entered.
             If cnt >= 2000 Then
                 System.Windows.Forms.Application.DoEvents()
@@ -377,7 +377,14 @@ Public Class Form1
         Button8.Enabled = False                  '測定中CSV保存ボタンを無効にする
         stop_on = 0                             '中止スイッチOFF
 
-        data_recv()                           'データ出力送信、データ受信
+        Do
+            data_recv()                           'データ出力送信、データ受信
+            If Not CheckBox2.Checked Then Exit Do
+            ' Repeat (CheckBox2): Stop can be clicked between sweeps, and each new sweep replaces the trace.
+            System.Windows.Forms.Application.DoEvents()
+            If stop_on = 1 Then Exit Do
+            Chart1.Series(0).Points.Clear()
+        Loop
 
         Try
             ' Errors while closing the port are ignored, so the buttons below are always

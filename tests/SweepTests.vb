@@ -37,6 +37,23 @@ Public Class SweepTests
     End Sub
 
     <Fact>
+    Public Sub RepeatSweepsAgainUntilStop()
+        SetSweep("49000", "51000", 1000, 40)
+        form.CheckBox2.Checked = True
+        ' The timer ticks only where Form1 lets events run: between sweeps of fewer than 2000 points.
+        Dim counts As New List(Of Integer)
+        WhileModal(AddressOf form.Button6.PerformClick, Function()
+                                                           counts.Add(form.Chart1.Series(0).Points.Count)
+                                                           If counts.Count < 3 Then Return False
+                                                           form.Button7.PerformClick()
+                                                           Return True
+                                                       End Function)
+        Assert.Equal({3, 3, 3}, counts)
+        Assert.True(form.Button6.Enabled And form.Button8.Enabled)
+        Assert.False(form.SerialPort1.IsOpen)
+    End Sub
+
+    <Fact>
     Public Sub APortThatCannotBeOpenedGivesItsMessage()
         form.ComboBox1.Items.Add("/dev/ttyNone")
         form.ComboBox1.SelectedItem = "/dev/ttyNone"
