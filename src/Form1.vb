@@ -101,6 +101,12 @@ Public Class Form1
         ' The span is kept and moved around the new center. Example: 0 to 160 MHz with center 100
         ' becomes 20 to 180 MHz.
         chart_width = (stop_f - start_f) / 2      'チャートの横幅
+        ' A center that would put start below 0 Hz or stop beyond Integer range is refused, and the
+        ' previous center is kept.
+        If center_f < chart_width Or center_f + chart_width > Integer.MaxValue Then
+            MsgBox("周波数が範囲外です。")
+            center_f = start_f + chart_width
+        End If
         start_f = center_f - chart_width
         stop_f = center_f + chart_width
         f_disp()
@@ -113,17 +119,22 @@ Public Class Form1
         Dim tmp_start_f As Double
 
         Try
-            ' The value is held as Double so it can be checked against stop_f before being
-            ' narrowed into start_f.
-            tmp_start_f = CDbl(Me.TextBox3.Text) * unit_f
+            ' The value is narrowed to Integer here, so a value beyond Integer range is handled like
+            ' non-numeric input. It is held in tmp_start_f until it has been checked against stop_f.
+            tmp_start_f = CInt(CDbl(Me.TextBox3.Text) * unit_f)
         Catch ex As Exception
             MsgBox("数値を入れてください")
             TextBox3.Text = CStr(start_f / unit_f)
             Exit Sub
         End Try
-        ' start_f must stay strictly below stop_f. An equal value is also refused.
+        ' start_f must stay strictly below stop_f. An equal value is also refused, and so is a value
+        ' below 0 Hz.
         If tmp_start_f >= stop_f Then
             MsgBox("ストップ周波数より小さくしてください")
+            TextBox3.Text = CStr(start_f / unit_f)
+            Exit Sub
+        ElseIf tmp_start_f < 0 Then
+            MsgBox("0以上にしてください")
             TextBox3.Text = CStr(start_f / unit_f)
             Exit Sub
         Else
@@ -140,7 +151,7 @@ Public Class Form1
         Dim tmp_stop_f As Double
 
         Try
-            tmp_stop_f = CDbl(Me.TextBox4.Text) * unit_f
+            tmp_stop_f = CInt(CDbl(Me.TextBox4.Text) * unit_f)
         Catch ex As Exception
             MsgBox("数値を入れてください")
             TextBox4.Text = CStr(stop_f / unit_f)

@@ -48,6 +48,9 @@ Public Class SettingsTests
         Assert.Equal({"20", "180"}, {form.TextBox3.Text, form.TextBox4.Text})
         Assert.Equal(20.0, form.Chart1.ChartAreas(0).AxisX.Minimum)
         Assert.Equal(180.0, form.Chart1.ChartAreas(0).AxisX.Maximum)
+        form.TextBox2.Text = "50"
+        Assert.Equal("周波数が範囲外です。", MessageOf(AddressOf form.Button2.PerformClick))
+        Assert.Equal({"100", "20", "180"}, {form.TextBox2.Text, form.TextBox3.Text, form.TextBox4.Text})
     End Sub
 
     <Fact>
@@ -71,6 +74,11 @@ Public Class SettingsTests
         form.TextBox4.Text = "0"
         Assert.Equal("スタート周波数より大きくしてください", MessageOf(AddressOf form.Button4.PerformClick))
         Assert.Equal("160", form.TextBox4.Text)
+        form.TextBox3.Text = "-10"
+        Assert.Equal("0以上にしてください", MessageOf(AddressOf form.Button3.PerformClick))
+        form.TextBox4.Text = "3000"
+        Assert.Equal("数値を入れてください", MessageOf(AddressOf form.Button4.PerformClick))
+        Assert.Equal({"0", "160"}, {form.TextBox3.Text, form.TextBox4.Text})
         Assert.Equal({0.0, 160.0}, {form.Chart1.ChartAreas(0).AxisX.Minimum, form.Chart1.ChartAreas(0).AxisX.Maximum})
     End Sub
 
