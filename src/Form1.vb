@@ -440,7 +440,7 @@ Public Class Form1
                 nn1 = (1 + nn1) / (1 - nn1)
                 '最新クリック点を保存
                 '以前マーカーがあれば無しにしてから
-                If Rs_save.PointIndex > -1 Then Rs_save.Series.Points(Rs_save.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.None
+                If Rs_save.PointIndex > -1 AndAlso Rs_save.PointIndex < Rs_save.Series.Points.Count Then Rs_save.Series.Points(Rs_save.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.None
                 Rs_save = Rs
                 Rs.Series.Points(Rs.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.Circle
                 ' The deltas are computed back from these two-decimal strings, so they carry that
@@ -457,7 +457,7 @@ Public Class Form1
                 nn1 = (1 + nn1) / (1 - nn1)
                 '最新クリック点を保存
                 '以前マーカーがあれば無しにしてから
-                If Re_save.PointIndex > -1 Then Re_save.Series.Points(Re_save.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.None
+                If Re_save.PointIndex > -1 AndAlso Re_save.PointIndex < Re_save.Series.Points.Count Then Re_save.Series.Points(Re_save.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.None
                 Re_save = Re
                 Re.Series.Points(Re.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.Cross
 

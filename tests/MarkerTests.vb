@@ -43,5 +43,11 @@ Public Class MarkerTests
         Click(1, 1)
         Assert.Equal("120.00", form.TextBox6.Text)
         Assert.Equal(MarkerStyle.Circle, points(2).MarkerStyle)
+
+        ' A new trace with fewer points than the old marker's index still takes a marker.
+        points.Clear()
+        points.AddXY(40, -30)
+        ClickOn(0)
+        Assert.Equal("40.00", form.TextBox6.Text)
     End Sub
 End Class
