@@ -62,8 +62,13 @@ Public Class Form1
         Try
             disp_renji = CDbl(Me.TextBox15.Text)
             ' The range is kept positive and at most 80, so the Y minimum is always below the
-            ' maximum.
+            ' maximum. A range of 0 is refused and set back to 80.
             disp_renji = Math.Abs(disp_renji)
+            If disp_renji = 0 Then
+                MsgBox("レンジは0より大きくしてください")
+                disp_renji = 80
+                TextBox15.Text = CStr(80)
+            End If
             If disp_renji > 80 Then
                 MsgBox("最大レンジは80dBmです。")
                 disp_renji = 80
