@@ -388,9 +388,10 @@ Public Class Form1
         Chart1.Series(0).Points.Clear()
         Chart1.Series(1).Points.Clear()
         Chart1.Series(2).Points.Clear()
-        ' Start and CSV save stay disabled until data_recv returns.
+        ' Start, CSV save and the unit buttons stay disabled until the sweeps end.
         Button6.Enabled = False                  '測定連続スタートではスタートボタンを無効とする
         Button8.Enabled = False                  '測定中CSV保存ボタンを無効にする
+        GroupBox1.Enabled = False
         stop_on = 0                             '中止スイッチOFF
 
         Do
@@ -411,6 +412,7 @@ Public Class Form1
         End Try
         Button6.Enabled = True                  '測定連続スタートなら再度スタートボタンを押せるようにする
         Button8.Enabled = True                  '測定後CSV保存ボタンを有効にする
+        GroupBox1.Enabled = True
         ToolStripStatusLabel1.Text = "000,000,000Hz"            'ステータスバーに表示している表示をクリア
     End Sub
 
