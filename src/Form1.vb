@@ -280,8 +280,8 @@ Public Class Form1
     End Sub
 
     Sub data_recv()
-        Dim tmp1 As Integer = 0
-        Dim tmp2 As String = ""
+        Dim hi_byte As Integer = 0
+        Dim lo_byte As Integer = 0
         Dim dta As Double
         Dim data_cmd As String
         Dim dds_step_f As Integer, cnt As Integer
@@ -336,8 +336,8 @@ Public Class Form1
             Try
                 ' With ReadTimeout at 10000 ms, a device that stops sending throws here after 10
                 ' s. "Z" is then sent and the loop ends.
-                tmp1 = SerialPort1.ReadByte
-                tmp2 = CStr(SerialPort1.ReadByte)
+                hi_byte = SerialPort1.ReadByte
+                lo_byte = SerialPort1.ReadByte
             Catch ex As Exception
                 MsgBox("受信タイムアウトです。")
                 SerialPort1.Write("Z")
@@ -351,9 +351,9 @@ Public Class Form1
                 Exit Sub
             End If
             ' The two received bytes form a 16-bit raw value, high byte first, which is then
-            ' scaled to dBm. Example: tmp1 = 1, tmp2 = 0 gives 256, then 256 * 0.002437 - 0.25 =
+            ' scaled to dBm. Example: hi_byte = 1, lo_byte = 0 gives 256, then 256 * 0.002437 - 0.25 =
             ' 0.3739, then 0.3739 / 0.025 - 74 = about -59.0 dBm.
-            dta = ((tmp1 * 256) + tmp2) * 0.002437 - 0.25
+            dta = ((hi_byte * 256) + lo_byte) * 0.002437 - 0.25
             dta = dta / 0.025 - 74
             ' At a frequency of 0 or 1 Hz the reading is replaced by -80.
             If dds_out_f <= 1 Then      '設定が0周波数の時最低値にする なんか変な値で上がる
@@ -363,7 +363,7 @@ Public Class Form1
             'チャートのX軸がスタートからストップ     チャートのX軸がMHz単位で描かれる
             Chart1.Series(0).Points.AddXY(dds_out_f / unit_f, dta)
             ToolStripStatusLabel1.Text = dds_out_f.ToString("000,000,000Hz") & " " & _
-                                          tmp1.ToString() & " " & tmp2.ToString()
+                                          hi_byte.ToString() & " " & lo_byte.ToString()
         Next
     End Sub
 
