@@ -426,10 +426,10 @@ Public Class Form1
     End Sub
 
     Private Sub Chart1_MouseClick(sender As Object, e As MouseEventArgs) Handles Chart1.MouseClick
-        Dim yy1 As Double
-        Dim kk1 As Double
+        Dim marker_dbm As Double
+        Dim marker_f As Double
         'dBmリニアー値
-        Dim nn1 As Double
+        Dim marker_linear As Double
 
         Try
 
@@ -439,12 +439,12 @@ Public Class Form1
                 ' Catch below ignores the click.
                 Rs = Chart1.HitTest(e.X, e.Y)
                 'チャートエリアのプラスマイナスからdbmを演算
-                kk1 = Rs.Series.Points(Rs.PointIndex).XValue
-                yy1 = Rs.Series.Points(Rs.PointIndex).YValues(0)
-                nn1 = Math.Pow(10, yy1 / 20)
+                marker_f = Rs.Series.Points(Rs.PointIndex).XValue
+                marker_dbm = Rs.Series.Points(Rs.PointIndex).YValues(0)
+                marker_linear = Math.Pow(10, marker_dbm / 20)
 
                 '倍律変換
-                nn1 = (1 + nn1) / (1 - nn1)
+                marker_linear = (1 + marker_linear) / (1 - marker_linear)
                 '最新クリック点を保存
                 '以前マーカーがあれば無しにしてから
                 If Rs_save.PointIndex > -1 AndAlso Rs_save.PointIndex < Rs_save.Series.Points.Count Then Rs_save.Series.Points(Rs_save.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.None
@@ -452,24 +452,24 @@ Public Class Form1
                 Rs.Series.Points(Rs.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.Circle
                 ' The deltas are computed back from these two-decimal strings, so they carry that
                 ' rounding.
-                TextBox6.Text = kk1.ToString("F")
-                TextBox7.Text = yy1.ToString("F")
+                TextBox6.Text = marker_f.ToString("F")
+                TextBox7.Text = marker_dbm.ToString("F")
             Else                                    'マーカー2クリック
                 Re = Chart1.HitTest(e.X, e.Y)
-                kk1 = Re.Series.Points(Re.PointIndex).XValue
-                yy1 = Re.Series.Points(Re.PointIndex).YValues(0)
-                nn1 = Math.Pow(10, yy1 / 20)
+                marker_f = Re.Series.Points(Re.PointIndex).XValue
+                marker_dbm = Re.Series.Points(Re.PointIndex).YValues(0)
+                marker_linear = Math.Pow(10, marker_dbm / 20)
 
                 '倍律変換
-                nn1 = (1 + nn1) / (1 - nn1)
+                marker_linear = (1 + marker_linear) / (1 - marker_linear)
                 '最新クリック点を保存
                 '以前マーカーがあれば無しにしてから
                 If Re_save.PointIndex > -1 AndAlso Re_save.PointIndex < Re_save.Series.Points.Count Then Re_save.Series.Points(Re_save.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.None
                 Re_save = Re
                 Re.Series.Points(Re.PointIndex).MarkerStyle = DataVisualization.Charting.MarkerStyle.Cross
 
-                TextBox8.Text = kk1.ToString("F")
-                TextBox9.Text = yy1.ToString("F")
+                TextBox8.Text = marker_f.ToString("F")
+                TextBox9.Text = marker_dbm.ToString("F")
             End If
 
             'Relative Pointは単位がＭＨz  X軸の単位＝Ｍｈｚ
